@@ -1,0 +1,61 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the dialogs that one click opens, in turn, from a Windows Forms timer started on the
+''' test's thread (shared/NOTES.md). Each answer is the text of the button to click, or
+''' "button|path" to put a file name or folder path in the dialog first.
+''' </summary>
+Friend Module Dialogs
+
+    Function Answer(ByVal click As Action, ParamArray ByVal answers As String()) As List(Of String)
+        Dim pending As New Queue(Of String)(answers)
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                If pending.Count = 0 Then Return
+                Dim parts As String() = pending.Peek.Split("|"c)
+                For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+                    Dim dialog As Form = Application.OpenForms(i)
+                    Dim button As Button = Find(Of Button)(dialog, Function(b) b.Text = parts(0))
+                    If Not dialog.Visible OrElse button Is Nothing Then Continue For
+                    pending.Dequeue()
+                    seen.Add(Describe(dialog))
+                    If parts.Length > 1 Then Fill(dialog, parts(1))
+                    button.PerformClick()
+                    Return
+                Next
+            End Sub
+        timer.Start()
+        Try
+            click()
+        Finally
+            timer.Stop()
+        End Try
+        Assert.Empty(pending)
+        Return seen
+    End Function
+
+    Private Sub Fill(ByVal dialog As Form, ByVal path As String)
+        Dim owner As FieldInfo = dialog.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If owner IsNot Nothing AndAlso TypeOf owner.GetValue(dialog) Is FolderBrowserDialog Then
+            CType(owner.GetValue(dialog), FolderBrowserDialog).SelectedPath = path
+        Else
+            Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = path
+        End If
+    End Sub
+
+    Private Function Describe(ByVal dialog As Form) As String
+        Dim text As FieldInfo = dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog)))
+    End Function
+
+    Function Find(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
+        For Each child As Control In parent.Controls
+            If TypeOf child Is T AndAlso match(CType(child, T)) Then Return CType(child, T)
+            Dim inner As T = Find(child, match)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+End Module
