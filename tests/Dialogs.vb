@@ -1,19 +1,28 @@
+Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
 ''' Answers the dialogs that one click opens, in turn, from a Windows Forms timer started on the
 ''' test's thread (shared/NOTES.md). Each answer is the text of the button to click, or
-''' "button|path" to put a file name or folder path in the dialog first.
+''' "button|path" to put a file name or folder path in the dialog first. Returns the text of
+''' each dialog met, message boxes by their message.
 ''' </summary>
 Friend Module Dialogs
 
     Function Answer(ByVal click As Action, ParamArray ByVal answers As String()) As List(Of String)
         Dim pending As New Queue(Of String)(answers)
         Dim seen As New List(Of String)
+        Dim before As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                If pending.Count = 0 Then Return
+                If pending.Count = 0 Then
+                    ' A dialog that no answer expects is closed, and shows in the result.
+                    For Each other As Form In Application.OpenForms.Cast(Of Form).Except(before).ToList
+                        If other.Visible And other.Modal Then seen.Add(Describe(other)) : other.DialogResult = DialogResult.Cancel
+                    Next
+                    Return
+                End If
                 Dim parts As String() = pending.Peek.Split("|"c)
                 For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
                     Dim dialog As Form = Application.OpenForms(i)
@@ -48,6 +57,20 @@ Friend Module Dialogs
     Private Function Describe(ByVal dialog As Form) As String
         Dim text As FieldInfo = dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog)))
+    End Function
+
+    ''' <summary>The path of a file in stubs/, or of stubs/ itself for "".</summary>
+    Function Stub(ByVal name As String) As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs", name)).TrimEnd("/"c)
+    End Function
+
+    ''' <summary>What the stand-in tools wrote to tool-calls.log in the working folder.</summary>
+    Function ToolCalls() As String
+        For wait As Integer = 1 To 100
+            If File.Exists("tool-calls.log") AndAlso File.ReadAllText("tool-calls.log").EndsWith(vbLf) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return If(File.Exists("tool-calls.log"), File.ReadAllText("tool-calls.log").TrimEnd(), "")
     End Function
 
     Function Find(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
