@@ -74,7 +74,7 @@ Public Class frmMain
         ' The temporary copy is kept on drive C:, so Unixpathmkr can convert its path for the
         ' tools.
         OpenTemp = "C:\temp\SZSToolsGUI\" + OpenFileName
-        My.Computer.FileSystem.CopyFile(Variable, OpenTemp, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+        My.Computer.FileSystem.CopyFile(Variable, OpenTemp, True)
         lblLoadFileR.Text = OpenFileName
     End Sub
 
@@ -235,7 +235,7 @@ Public Class frmMain
             OpenTempUnix = Unixpathmkr(OpenTemp)
             ' Chr(34) quotes each path so names with spaces reach the tool as one argument.
             Shell2(WSZSTPath + "\wszst.exe", "NORM " + Chr(34) + OpenTempUnix + Chr(34))
-            My.Computer.FileSystem.CopyFile(OpenTemp, myString, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+            My.Computer.FileSystem.CopyFile(OpenTemp, myString, True)
             savecompleted = True
         End If
 
@@ -275,12 +275,12 @@ Public Class frmMain
         End If
 
         If CombiExt = "KMP-KMP" Then
-            My.Computer.FileSystem.CopyFile(OpenTemp, myString, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+            My.Computer.FileSystem.CopyFile(OpenTemp, myString, True)
             savecompleted = True
         End If
 
         If CombiExt = "BMG-BMG" Then
-            My.Computer.FileSystem.CopyFile(OpenTemp, myString, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+            My.Computer.FileSystem.CopyFile(OpenTemp, myString, True)
             savecompleted = True
         End If
 
