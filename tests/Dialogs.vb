@@ -4,8 +4,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Answers the dialogs that one click opens, in turn, from a Windows Forms timer started on the
 ''' test's thread (shared/NOTES.md). Each answer is the text of the button to click, or
-''' "button|path" to put a file name or folder path in the dialog first. Returns the text of
-''' each dialog met, message boxes by their message.
+''' "button|path" to put a file name or folder path in the dialog first. Returns what the
+''' message boxes said, and the title of any other dialog that no answer expected.
 ''' </summary>
 Friend Module Dialogs
 
@@ -27,9 +27,10 @@ Friend Module Dialogs
                 For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
                     Dim dialog As Form = Application.OpenForms(i)
                     Dim button As Button = Find(Of Button)(dialog, Function(b) b.Text = parts(0))
-                    If Not dialog.Visible OrElse button Is Nothing Then Continue For
+                    If Not dialog.Visible OrElse button Is Nothing OrElse before.Contains(dialog) Then Continue For
                     pending.Dequeue()
-                    seen.Add(Describe(dialog))
+                    before.Add(dialog)
+                    If IsMessage(dialog) Then seen.Add(Describe(dialog))
                     If parts.Length > 1 Then Fill(dialog, parts(1))
                     button.PerformClick()
                     Return
@@ -54,9 +55,13 @@ Friend Module Dialogs
         End If
     End Sub
 
+    Private Function IsMessage(ByVal dialog As Form) As Boolean
+        Return dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic) IsNot Nothing
+    End Function
+
     Private Function Describe(ByVal dialog As Form) As String
-        Dim text As FieldInfo = dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Return If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog)))
+        If Not IsMessage(dialog) Then Return dialog.Text
+        Return CStr(dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog))
     End Function
 
     ''' <summary>The path of a file in stubs/, or of stubs/ itself for "".</summary>
