@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
 ''' <summary>
 ''' Answers the dialogs that one click opens, in turn, from a Windows Forms timer started on the
 ''' test's thread (shared/NOTES.md). Each answer is the text of the button to click, or
@@ -19,7 +16,7 @@ Friend Module Dialogs
                 If pending.Count = 0 Then
                     ' A dialog that no answer expects is closed, and shows in the result.
                     For Each other As Form In Application.OpenForms.Cast(Of Form).Except(before).ToList
-                        If other.Visible And other.Modal Then seen.Add(Describe(other)) : other.DialogResult = DialogResult.Cancel
+                        If other.Visible And other.Modal Then seen.Add(If(Message(other), other.Text)) : other.DialogResult = DialogResult.Cancel
                     Next
                     Return
                 End If
@@ -30,7 +27,7 @@ Friend Module Dialogs
                     If Not dialog.Visible OrElse button Is Nothing OrElse before.Contains(dialog) Then Continue For
                     pending.Dequeue()
                     before.Add(dialog)
-                    If IsMessage(dialog) Then seen.Add(Describe(dialog))
+                    If Message(dialog) IsNot Nothing Then seen.Add(Message(dialog))
                     If parts.Length > 1 Then Fill(dialog, parts(1))
                     button.PerformClick()
                     Return
@@ -55,13 +52,10 @@ Friend Module Dialogs
         End If
     End Sub
 
-    Private Function IsMessage(ByVal dialog As Form) As Boolean
-        Return dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic) IsNot Nothing
-    End Function
-
-    Private Function Describe(ByVal dialog As Form) As String
-        If Not IsMessage(dialog) Then Return dialog.Text
-        Return CStr(dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog))
+    ''' <summary>What a message box says, or Nothing for another form.</summary>
+    Private Function Message(ByVal dialog As Form) As String
+        Dim text As FieldInfo = dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(text Is Nothing, Nothing, CStr(text.GetValue(dialog)))
     End Function
 
     ''' <summary>The path of a file in stubs/, or of stubs/ itself for "".</summary>
@@ -78,7 +72,7 @@ Friend Module Dialogs
         Return If(File.Exists("tool-calls.log"), File.ReadAllText("tool-calls.log").TrimEnd(), "")
     End Function
 
-    Function Find(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
+    Private Function Find(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
         For Each child As Control In parent.Controls
             If TypeOf child Is T AndAlso match(CType(child, T)) Then Return CType(child, T)
             Dim inner As T = Find(child, match)

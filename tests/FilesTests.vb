@@ -1,6 +1,3 @@
-Imports System.IO
-Imports WSZSTools_GUI
-
 Public Class FilesTests
     Implements IDisposable
 

@@ -1,5 +1,3 @@
-Imports WSZSTools_GUI
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class StartTests

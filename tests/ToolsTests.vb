@@ -1,6 +1,3 @@
-Imports System.IO
-Imports WSZSTools_GUI
-
 Public Class ToolsTests
     Private ReadOnly Settings As WSZSTools_GUI.My.MySettings = WSZSTools_GUI.My.MySettings.Default
 
