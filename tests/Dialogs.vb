@@ -27,7 +27,8 @@ Friend Module Dialogs
                     If Not dialog.Visible OrElse button Is Nothing OrElse before.Contains(dialog) Then Continue For
                     pending.Dequeue()
                     before.Add(dialog)
-                    If Message(dialog) IsNot Nothing Then seen.Add(Message(dialog))
+                    Dim said As String = Message(dialog)
+                    If said IsNot Nothing Then seen.Add(said)
                     If parts.Length > 1 Then Fill(dialog, parts(1))
                     button.PerformClick()
                     Return

@@ -31,12 +31,11 @@ Public Class ToolsTests
         Using console As New frmCommandConsole
             console.Show()
             console.CodeBox.Text = "#wbmgt# DEC #open# -o"
-            Assert.Empty(Answer(AddressOf console.btnExecute.PerformClick))
-            Assert.Equal("wbmgt.exe 'DEC' '/cygdrive/c/temp/SZSToolsGUI/a.bmg' '-o'", ToolCalls())
-
-            File.Delete("tool-calls.log")
-            Assert.Empty(Answer(AddressOf console.ExecuteToolStripMenuItem.PerformClick))
-            Assert.Equal("wbmgt.exe 'DEC' '/cygdrive/c/temp/SZSToolsGUI/a.bmg' '-o'", ToolCalls())
+            For Each execute As Action In New Action() {AddressOf console.btnExecute.PerformClick, AddressOf console.ExecuteToolStripMenuItem.PerformClick}
+                File.Delete("tool-calls.log")
+                Assert.Empty(Answer(execute))
+                Assert.Equal("wbmgt.exe 'DEC' '/cygdrive/c/temp/SZSToolsGUI/a.bmg' '-o'", ToolCalls())
+            Next
         End Using
     End Sub
 
