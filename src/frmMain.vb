@@ -126,14 +126,14 @@ Public Class frmMain
             OpenExtension = "TXT"
         End If
 
-        ' Result 1 clears the open state, and 2 and 3 mark the text as KMP or BMG text. Any other
+        ' Result 2 clears the open state, and 1 and 3 mark the text as KMP or BMG text. Any other
         ' result leaves OpenExtension as "TXT", which no save branch accepts.
         If OpenExtension = "TXT" Then
             Dim mytxttype As New TXTtypeDialog
             Dim typeanswer As Integer = mytxttype.ShowDialog
-            If typeanswer = 1 Then
+            If typeanswer = 2 Then
                 Reset()
-            ElseIf typeanswer = 2 Then
+            ElseIf typeanswer = 1 Then
                 OpenExtension = "TXT/KMP"
                 OpenCopy(myString)
                 lblInfo.Text = "You have opened a KMP-TXT file," + vbLf + "you can save it as KMP and KMP-TXT"

@@ -63,6 +63,10 @@ Public Class FilesTests
 
         Open(text, "Cancel")
         Assert.Equal("None", Main.lblLoadFileR.Text)
+
+        ' Closed with the window's close box, which chooses nothing.
+        Assert.Equal({"Specify Text Type"}, Open(text))
+        Assert.Equal("None", Main.lblLoadFileR.Text)
     End Sub
 
     <Fact>
