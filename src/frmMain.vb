@@ -112,17 +112,17 @@ Public Class frmMain
 
         OpenFileName = System.IO.Path.GetFileName(myString)
 
-        ' Matching is case-sensitive, so only lower-case extensions are recognised.
-        If myString.EndsWith(".szs") Then
+        ' Matching ignores case, so "A.SZS" is recognised as well as "a.szs".
+        If myString.EndsWith(".szs", StringComparison.OrdinalIgnoreCase) Then
             OpenExtension = "SZS"
         End If
-        If myString.EndsWith(".kmp") Then
+        If myString.EndsWith(".kmp", StringComparison.OrdinalIgnoreCase) Then
             OpenExtension = "KMP"
         End If
-        If myString.EndsWith(".bmg") Then
+        If myString.EndsWith(".bmg", StringComparison.OrdinalIgnoreCase) Then
             OpenExtension = "BMG"
         End If
-        If myString.EndsWith(".txt") Then
+        If myString.EndsWith(".txt", StringComparison.OrdinalIgnoreCase) Then
             OpenExtension = "TXT"
         End If
 

@@ -52,6 +52,9 @@ Public Class FilesTests
 
         Open(Make("a.kmp", {5, 6}))
         Assert.Equal({5, 6}, File.ReadAllBytes(Temp))
+
+        Open(Make("D.BMG", {8}))
+        Assert.Contains("BMG file", Main.lblInfo.Text)
     End Sub
 
     <Fact>
