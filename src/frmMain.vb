@@ -48,15 +48,16 @@ Public Class frmMain
     End Sub
 
     'To run a program
-    Public Sub Shell2(ByVal FileName As String, ByVal Arguments As String)
+    Public Sub Shell2(ByVal FileName As String, ByVal Arguments As String, Optional ByVal WaitForExit As Boolean = False)
         Dim myprocess As New Diagnostics.ProcessStartInfo
         With myprocess
             .FileName = (FileName)
             .Arguments = Arguments
         End With
-        ' Process.Start returns as soon as the tool has started. It does not wait for the tool to
-        ' exit or look at its result.
-        Diagnostics.Process.Start(myprocess)
+        ' Process.Start returns as soon as the tool has started. Only with WaitForExit does it wait
+        ' for the tool to exit; it never looks at its result.
+        Dim started As Diagnostics.Process = Diagnostics.Process.Start(myprocess)
+        If WaitForExit = True Then started.WaitForExit()
     End Sub
 
     'Check if SZS Directory is empty
@@ -234,7 +235,7 @@ Public Class frmMain
         If CombiExt = "SZS-SZS" Then
             OpenTempUnix = Unixpathmkr(OpenTemp)
             ' Chr(34) quotes each path so names with spaces reach the tool as one argument.
-            Shell2(WSZSTPath + "\wszst.exe", "NORM " + Chr(34) + OpenTempUnix + Chr(34))
+            Shell2(WSZSTPath + "\wszst.exe", "NORM " + Chr(34) + OpenTempUnix + Chr(34), True)
             My.Computer.FileSystem.CopyFile(OpenTemp, myString, True)
             savecompleted = True
         End If

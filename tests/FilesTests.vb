@@ -95,6 +95,15 @@ Public Class FilesTests
 
         Assert.Equal({"This file cant be saved as -SZS."}, Save(Path.Combine(Source, "out", "saved.szs"), "OK"))
         Assert.Equal("a.kmp", Main.lblLoadFileR.Text)
+
+        ' A tool that rewrites the temporary copy after a while, as NORM does.
+        Dim tool As String = Make("slow/wszst.exe", Text.Encoding.ASCII.GetBytes("#!/bin/sh" & vbLf & "sleep 1" & vbLf &
+            "echo normalized > ""$(echo ""$2"" | sed 's#^/cygdrive/c/#C:/#')""" & vbLf))
+        Process.Start("chmod", "+x " & tool).WaitForExit()
+        Open(Make("b.szs", {1}))
+        frmMain.WSZSTPath = Path.GetDirectoryName(tool)
+        Assert.Empty(Save(Path.Combine(Source, "out", "saved.szs")))
+        Assert.Equal("normalized" & vbLf, File.ReadAllText(Path.Combine(Source, "out", "saved.szs")))
     End Sub
 
     <Fact>
