@@ -29,8 +29,8 @@ Public Class frmCommandConsole
     End Sub
 
     ''' <summary>
-    ''' Only drive C is mapped, e.g. "C:\Games\a.szs" becomes "/cygdrive/c/Games/a.szs". Input
-    ''' without a backslash or without "C:/" returns "".
+    ''' Any drive is mapped, e.g. "C:\Games\a.szs" becomes "/cygdrive/c/Games/a.szs". Input
+    ''' without a backslash or without a drive returns "".
     ''' </summary>
     Function Unixpathmkr(ByVal Inputvar As String) As Object
 
@@ -45,8 +45,8 @@ Public Class frmCommandConsole
             ReplaceVar = Replace(InVar, "\", "/")
         End If
 
-        If InStr(1, ReplaceVar, "C:/") > 0 Then
-            ReplaceVar2 = Replace(ReplaceVar, "C:/", "/cygdrive/c/")
+        If Mid(ReplaceVar, 2, 2) = ":/" Then
+            ReplaceVar2 = "/cygdrive/" & LCase(Mid(ReplaceVar, 1, 1)) & Mid(ReplaceVar, 3)
         End If
 
         Unixpathmkr = ReplaceVar2

@@ -81,9 +81,8 @@ Public Class frmMain
 
     'Converts a path to a unix path
     Public Function Unixpathmkr(ByVal Inputvar As String)
-        ' Only paths on drive C: are rewritten. A path with no backslash, or on another drive,
-        ' returns an empty string. Example: "C:\temp\SZSToolsGUI\a.szs" becomes
-        ' "/cygdrive/c/temp/SZSToolsGUI/a.szs".
+        ' Paths on a drive are rewritten; a path with no backslash or no drive returns an empty
+        ' string. Example: "C:\temp\SZSToolsGUI\a.szs" becomes "/cygdrive/c/temp/SZSToolsGUI/a.szs".
         Dim Slash As String = ""
         Dim Unixpath As String = ""
         Dim Value As String = ""
@@ -91,8 +90,8 @@ Public Class frmMain
         If InStr(1, Unixpath, "\") > 0 Then
             Slash = Replace(Unixpath, "\", "/")
         End If
-        If InStr(1, Slash, "C:/") > 0 Then
-            Value = Replace(Slash, "C:/", "/cygdrive/c/")
+        If Mid(Slash, 2, 2) = ":/" Then
+            Value = "/cygdrive/" + LCase(Mid(Slash, 1, 1)) + Mid(Slash, 3)
         End If
         Return Value
     End Function

@@ -130,7 +130,7 @@ Public Class FilesTests
     <Fact>
     Sub PathRules()
         Assert.Equal("/cygdrive/c/temp/SZSToolsGUI/a b.szs", Main.Unixpathmkr("C:\temp\SZSToolsGUI\a b.szs"))
-        Assert.Equal("", Main.Unixpathmkr("D:\tracks\a.szs"))
+        Assert.Equal("/cygdrive/d/tracks/a.szs", Main.Unixpathmkr("D:\tracks\a.szs"))
 
         Make("full.d/sub/course.kcl", {1})
         Directory.CreateDirectory(Path.Combine(Source, "empty.d", "sub", "deeper"))

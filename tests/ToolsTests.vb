@@ -36,6 +36,7 @@ Public Class ToolsTests
                 Assert.Empty(Answer(execute))
                 Assert.Equal("wbmgt.exe 'DEC' '/cygdrive/c/temp/SZSToolsGUI/a.bmg' '-o'", ToolCalls())
             Next
+            Assert.Equal("/cygdrive/d/tracks/a.szs", console.Unixpathmkr("D:\tracks\a.szs"))
         End Using
     End Sub
 
