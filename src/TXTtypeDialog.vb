@@ -6,14 +6,14 @@ Public Class TXTtypeDialog
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Setting DialogResult closes the dialog when shown with ShowDialog.
-        Me.DialogResult = Windows.forms.dialogresult.Cancel
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub btnKMPtype_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKMPtype.Click
-        Me.DialogResult = Windows.forms.dialogresult.OK
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnBMGtype_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBMGtype.Click
-        Me.DialogResult = Windows.forms.dialogresult.Abort
+        Me.DialogResult = DialogResult.Abort
     End Sub
 End Class

@@ -165,8 +165,7 @@ Public Class frmCommandConsole
         ' Lets a file that does not exist yet be named without an overwrite warning.
         SFDiag.OverwritePrompt = False
         Dim result As Integer = SFDiag.ShowDialog()
-        ' 2 is DialogResult.Cancel; any other result is accepted.
-        If (result <> 2) Then
+        If (result <> DialogResult.Cancel) Then
             CCFile1Result = SFDiag.FileName
             ' The caption shows the placeholder to type into the command.
             btnFile1.Text = "#file1#"
@@ -177,7 +176,7 @@ Public Class frmCommandConsole
         Dim SFDiag As New SaveFileDialog
         SFDiag.OverwritePrompt = False
         Dim result As Integer = SFDiag.ShowDialog()
-        If (result <> 2) Then
+        If (result <> DialogResult.Cancel) Then
             CCFile2Result = SFDiag.FileName
             btnFile2.Text = "#file2#"
         End If
@@ -186,7 +185,7 @@ Public Class frmCommandConsole
     Private Sub btnDir1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDir1.Click
         Dim FBDiag As New FolderBrowserDialog
         Dim result As Integer = FBDiag.ShowDialog()
-        If (result <> 2) Then
+        If (result <> DialogResult.Cancel) Then
             CCDir1Result = FBDiag.SelectedPath
             btnDir1.Text = "#folder1#"
         End If
@@ -195,7 +194,7 @@ Public Class frmCommandConsole
     Private Sub btnDir2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDir2.Click
         Dim FBDiag As New FolderBrowserDialog
         Dim result As Integer = FBDiag.ShowDialog()
-        If (result <> 2) Then
+        If (result <> DialogResult.Cancel) Then
             CCDir2Result = FBDiag.SelectedPath
             btnDir2.Text = "#folder2#"
         End If

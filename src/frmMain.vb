@@ -126,18 +126,18 @@ Public Class frmMain
             OpenExtension = "TXT"
         End If
 
-        ' Result 2 clears the open state, and 1 and 3 mark the text as KMP or BMG text. Any other
+        ' Cancel clears the open state, and OK and Abort mark the text as KMP or BMG text. Any other
         ' result leaves OpenExtension as "TXT", which no save branch accepts.
         If OpenExtension = "TXT" Then
             Dim mytxttype As New TXTtypeDialog
             Dim typeanswer As Integer = mytxttype.ShowDialog
-            If typeanswer = 2 Then
+            If typeanswer = DialogResult.Cancel Then
                 Reset()
-            ElseIf typeanswer = 1 Then
+            ElseIf typeanswer = DialogResult.OK Then
                 OpenExtension = "TXT/KMP"
                 OpenCopy(myString)
                 lblInfo.Text = "You have opened a KMP-TXT file," + vbLf + "you can save it as KMP and KMP-TXT"
-            ElseIf typeanswer = 3 Then
+            ElseIf typeanswer = DialogResult.Abort Then
                 OpenExtension = "TXT/BMG"
                 OpenCopy(myString)
                 lblInfo.Text = "You have opened a BMG-TXT file," + vbLf + "you can save it as BMG and BMG-TXT"
