@@ -35,14 +35,10 @@ Public Class frmCommandConsole
     Function Unixpathmkr(ByVal Inputvar As String) As Object
 
         Dim ReplaceVar As String = ""
-        Dim InVar As String = ""
         Dim ReplaceVar2 As String = ""
 
-        ReplaceVar2 = ""
-        InVar = Inputvar
-
-        If InStr(1, InVar, "\") > 0 Then
-            ReplaceVar = Replace(InVar, "\", "/")
+        If InStr(1, Inputvar, "\") > 0 Then
+            ReplaceVar = Replace(Inputvar, "\", "/")
         End If
 
         If Mid(ReplaceVar, 2, 2) = ":/" Then

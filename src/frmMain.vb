@@ -51,7 +51,7 @@ Public Class frmMain
     Public Sub Shell2(ByVal FileName As String, ByVal Arguments As String, Optional ByVal WaitForExit As Boolean = False)
         Dim myprocess As New Diagnostics.ProcessStartInfo
         With myprocess
-            .FileName = (FileName)
+            .FileName = FileName
             .Arguments = Arguments
         End With
         ' Process.Start returns as soon as the tool has started. Only with WaitForExit does it wait
@@ -84,11 +84,9 @@ Public Class frmMain
         ' Paths on a drive are rewritten; a path with no backslash or no drive returns an empty
         ' string. Example: "C:\temp\SZSToolsGUI\a.szs" becomes "/cygdrive/c/temp/SZSToolsGUI/a.szs".
         Dim Slash As String = ""
-        Dim Unixpath As String = ""
         Dim Value As String = ""
-        Unixpath = Inputvar
-        If InStr(1, Unixpath, "\") > 0 Then
-            Slash = Replace(Unixpath, "\", "/")
+        If InStr(1, Inputvar, "\") > 0 Then
+            Slash = Replace(Inputvar, "\", "/")
         End If
         If Mid(Slash, 2, 2) = ":/" Then
             Value = "/cygdrive/" + LCase(Mid(Slash, 1, 1)) + Mid(Slash, 3)
@@ -213,7 +211,7 @@ Public Class frmMain
         Dim select_answer As Integer = mysave.ShowDialog
         If select_answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
 
-        Dim myString As String = mysave.FileName()
+        Dim myString As String = mysave.FileName
         Dim savecompleted As Boolean
 
         If myString.EndsWith(".szs") Then
@@ -379,8 +377,7 @@ Public Class frmMain
         ' Only the folder is stored, because wkmpt.exe and wbmgt.exe are started from the same
         ' folder as wszst.exe.
         If myString.EndsWith("wszst.exe") = True Then
-            Dim myString1 As String = My.Computer.FileSystem.GetParentPath(myString)
-            WSZSTPath = myString1
+            WSZSTPath = My.Computer.FileSystem.GetParentPath(myString)
             Configured = True
             lblConfiguredtest2.Visible = True
             lblConfiguredtest2.Text = "Yes"
