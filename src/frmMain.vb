@@ -168,17 +168,17 @@ Public Class frmMain
         Reset()
 
         Dim myString As String = myopen.SelectedPath
-        Dim myString1 As String = My.Computer.FileSystem.GetParentPath(myString)
-        Dim myString2 As String
+        Dim ParentPath As String = My.Computer.FileSystem.GetParentPath(myString)
+        Dim FolderName As String
 
-        myString2 = ""
+        FolderName = ""
 
         ' Example: "C:\work\track.d" with parent "C:\work" gives OpenFileName "track.d".
-        If InStr(myString, myString1) Then
-            myString2 = Replace(myString, myString1 + "\", "")
+        If InStr(myString, ParentPath) Then
+            FolderName = Replace(myString, ParentPath + "\", "")
         End If
 
-        OpenFileName = myString2
+        OpenFileName = FolderName
 
         ' Only a folder whose name ends in ".d" is taken as an SZS directory.
         If myString.EndsWith(".d") Then
